@@ -20,9 +20,8 @@ Public Class Form1
 
     Private Sub AddRecord()
         Dim r As System.Data.DataRow = _myTable.NewRow()
-        ' A new Random with fixed seed 5 is built on each call, so every added record gets the
-        ' same Value2.
-        Dim randomX As New Random(5)
+        ' One Random with seed 5 is kept across calls, so each added record gets the next Value2.
+        Static randomX As New Random(5)
         r.Item("Value1") = "Testing"
         r.Item("value2") = randomX.Next(1, 1000000)
         _myTable.Rows.Add(r)

@@ -46,12 +46,13 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub WriteLeavesBothRecordsWithoutTheKey()
+    Public Sub WriteLeavesTwoDistinctRecordsWithoutTheKey()
         Using form As Form = ShowForm()
             Click(form, "cmdOPEN", "cmdAdd", "cmdAdd", "cmdWrite")
             Dim doc As New XmlDocument()
             doc.Load(FileName)
             Assert.Equal(2, doc.SelectNodes("/*/Sample").Count)
+            Assert.NotEqual(doc.SelectNodes("/*/Sample/Value2")(0).InnerText, doc.SelectNodes("/*/Sample/Value2")(1).InnerText)
             Assert.DoesNotContain("MyHashedKey", doc.OuterXml)
         End Using
     End Sub
