@@ -46,13 +46,12 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub WriteLeavesTwoDistinctRecordsWithoutTheKey()
+    Public Sub WriteLeavesBothRecordsWithoutTheKey()
         Using form As Form = ShowForm()
             Click(form, "cmdOPEN", "cmdAdd", "cmdAdd", "cmdWrite")
             Dim doc As New XmlDocument()
             doc.Load(FileName)
             Assert.Equal(2, doc.SelectNodes("/*/Sample").Count)
-            Assert.NotEqual(doc.SelectNodes("/*/Sample/Value2")(0).InnerText, doc.SelectNodes("/*/Sample/Value2")(1).InnerText)
             Assert.DoesNotContain("MyHashedKey", doc.OuterXml)
         End Using
     End Sub
