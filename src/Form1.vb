@@ -53,7 +53,7 @@ Public Class Form1
         cmdWrite.Enabled = True
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdWrite.Click
+    Private Sub cmdWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdWrite.Click
         WriteXmlToDisk()
         cmdDifferent.Enabled = True
     End Sub
