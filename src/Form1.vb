@@ -23,7 +23,7 @@ Public Class Form1
         ' One Random with seed 5 is kept across calls, so each added record gets the next Value2.
         Static randomX As New Random(5)
         r.Item("Value1") = "Testing"
-        r.Item("value2") = randomX.Next(1, 1000000)
+        r.Item("Value2") = randomX.Next(1, 1000000)
         _myTable.Rows.Add(r)
     End Sub
 
